@@ -234,7 +234,7 @@ Friend Class FrmActivity
     Private Sub FrmActivity_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Me.Text = ServiceName & "-CylaTia Service Activity"
     End Sub
-    Private Sub lstActivity_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub lstActivity_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstActivity.DoubleClick, lstDebug.DoubleClick
         If Me.tabLog.SelectedIndex = 0 Then
             MsgBox(Me.lstActivity.Text, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text & " (Detail)")
         Else

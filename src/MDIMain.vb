@@ -181,6 +181,8 @@ Friend Class MDIMain
         Else
             oForm.BringToFront()
             oForm.Visible = True
+            ' Mono's MDI client shows an already visible, maximized view in front only once it is activated.
+            oForm.Activate()
         End If
 
 
