@@ -14,7 +14,10 @@ var keys = new Dictionary<string, string> {
     { "IMAP", @"Services\IMAP" }, { "POP", @"Services\POP" }, { "HTTPMAIL", @"Services\HTTPMAIL" }, { "MTA", @"Agents\MTA" } };
 var root = @"HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\";
 
-if (Args.Length == 2 && Args[0] == "setup") {
+if (Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") == null) {
+    print("set MONO_REGISTRY_PATH first, so that Mono's machine-wide registry stays untouched");
+    Environment.Exit(2);
+} else if (Args.Length == 2 && Args[0] == "setup") {
     foreach (var service in keys) {
         var folder = Path.GetFullPath(Path.Combine(Args[1], service.Key));
         Registry.SetValue(root + service.Value, "Activity Log Directory", Directory.CreateDirectory(Path.Combine(folder, "activity")).FullName);
