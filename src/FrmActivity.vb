@@ -10,6 +10,8 @@ Friend Class FrmActivity
     Private ActivityLoggingDirectory As String
     Private CurrentDebugFilePos As Long
     Private CurrentActivityFilePos As Long
+    Private CurrentDebugFileName As String
+    Private CurrentActivityFileName As String
     Private nCurrentView As Short
     Public Function GetActivityLoggingDirectory() As String
         Dim key_Renamed As String
@@ -117,6 +119,7 @@ Friend Class FrmActivity
         Dim sLine As String
         Dim nFileNo As Integer
         Dim fLog As Boolean
+        Dim sFileName As String
         ' Only the visible tab is scanned, so the hidden tab's position stays put until that tab
         ' is shown again.
         If Me.tabLog.SelectedIndex = 0 Then
@@ -124,10 +127,19 @@ Friend Class FrmActivity
         Else
             fLog = False
         End If
+        ' A new day's file is read from its start, not from the position saved in the last one.
+        sFileName = GetActiveFilename
+        If fLog And sFileName <> CurrentActivityFileName Then
+            CurrentActivityFileName = sFileName
+            CurrentActivityFilePos = 1
+        ElseIf Not fLog And sFileName <> CurrentDebugFileName Then
+            CurrentDebugFileName = sFileName
+            CurrentDebugFilePos = 1
+        End If
         Try
             nFileNo = FreeFile()
             ' Opened shared so the service can keep writing while the log is read.
-            FileOpen(nFileNo, GetActiveFilename, Microsoft.VisualBasic.OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
+            FileOpen(nFileNo, sFileName, Microsoft.VisualBasic.OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
 
             If fLog Then
                 Seek(nFileNo, CurrentActivityFilePos)
@@ -164,9 +176,10 @@ Friend Class FrmActivity
                 CurrentDebugFilePos = LOF(nFileNo)
             End If
             ' Any error, such as today's file not existing yet, ends the scan silently and leaves
-            ' the saved positions unchanged.
-            FileClose(nFileNo)
+            ' the saved positions unchanged. The file is closed either way.
         Catch pException As System.Exception
+        Finally
+            FileClose(nFileNo)
         End Try
     End Function
     Function GetLastActivityForActivity() As Long
@@ -197,6 +210,8 @@ Friend Class FrmActivity
     Public Sub Initialise()
         DebugLoggingDirectory = GetDebugLoggingDirectory()
         ActivityLoggingDirectory = GetActivityLoggingDirectory()
+        CurrentActivityFileName = GetFileName(1)
+        CurrentDebugFileName = GetFileName(2)
 
         If LoadHistoricData Then
             ' Position 1 is the start of the file, so today's existing lines are loaded, but only

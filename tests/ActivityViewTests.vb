@@ -66,6 +66,25 @@ Public Class ActivityViewTests
         Assert.Equal({"first line of a new day"}, oView.lstActivity.Items.Cast(Of String)())
     End Sub
 
+    <Fact>
+    Public Sub ANewDaysFileIsReadFromItsStart()
+        Try
+            UseTimeZone("Etc/GMT+12")
+            Start("SMTP", 0, "Connectors\SMTP")
+            AppendLines(Path.Combine(sActivityDir, Today("SMTP-Activity-")), "a longer line written late in the day")
+            oView.ScanFile()
+
+            ' 26 hours ahead of the first zone, so the date is always a later day.
+            UseTimeZone("Etc/GMT-14")
+            AppendLines(Path.Combine(sActivityDir, Today("SMTP-Activity-")), "first line of the next day")
+            oView.ScanFile()
+
+            Assert.Equal({"a longer line written late in the day", "first line of the next day"}, oView.lstActivity.Items.Cast(Of String)())
+        Finally
+            UseTimeZone(Nothing)
+        End Try
+    End Sub
+
     <Theory>
     <InlineData("SMTP", 0, "Connectors\SMTP")>
     <InlineData("IMAP", 1, "Services\IMAP")>

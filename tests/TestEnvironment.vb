@@ -28,6 +28,12 @@ Module TestEnvironment
         Return sPrefix & DateTime.Now.ToString("yyMMdd") & ".log"
     End Function
 
+    ''' <summary>Moves the clock of DateTime.Now to the zone given, or back to the machine's own for Nothing.</summary>
+    Sub UseTimeZone(ByVal sZone As String)
+        Environment.SetEnvironmentVariable("TZ", sZone)
+        TimeZoneInfo.ClearCachedData()
+    End Sub
+
     Sub AppendLines(ByVal sFile As String, ParamArray sLines() As String)
         File.AppendAllText(sFile, String.Join(vbCrLf, sLines) & vbCrLf)
     End Sub
