@@ -14,45 +14,45 @@ Friend Class FrmActivity
     Private CurrentActivityFileName As String
     Private nCurrentView As Short
     Public Function GetActivityLoggingDirectory() As String
-        Dim key_Renamed As String
+        Dim sKey As String
         Select Case ServiceName
             Case "POPC"
-                key_Renamed = "POP"
+                sKey = "POP"
             Case Else
-                key_Renamed = ServiceName
+                sKey = ServiceName
         End Select
         Select Case ServiceType
             Case 0
                 ' ServiceType 0 reads under Connectors, 1 under Services, and 2 or any other value
                 ' under Agents. POPC is looked up under the POP key.
-                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Connectors\" & key_Renamed, "Activity Log Directory", "")
+                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Connectors\" & sKey, "Activity Log Directory", "")
             Case 1
-                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Services\" & key_Renamed, "Activity Log Directory", "")
+                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Services\" & sKey, "Activity Log Directory", "")
             Case 2
-                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & key_Renamed, "Activity Log Directory", "")
+                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & sKey, "Activity Log Directory", "")
             Case Else
-                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & key_Renamed, "Activity Log Directory", "")
+                GetActivityLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & sKey, "Activity Log Directory", "")
         End Select
     End Function
     Public Function GetDebugLoggingDirectory() As String
-        Dim key_Renamed As String
+        Dim sKey As String
         Select Case ServiceName
             Case "POPC"
-                key_Renamed = "POP"
+                sKey = "POP"
             Case Else
-                key_Renamed = ServiceName
+                sKey = ServiceName
         End Select
         Select Case ServiceType
             Case 0
                 ' Same key layout as the activity lookup, but reads the debug directory value. A
                 ' missing value yields the empty default.
-                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Connectors\" & key_Renamed, "Debug Log File Directory", "")
+                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Connectors\" & sKey, "Debug Log File Directory", "")
             Case 1
-                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Services\" & key_Renamed, "Debug Log File Directory", "")
+                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Services\" & sKey, "Debug Log File Directory", "")
             Case 2
-                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & key_Renamed, "Debug Log File Directory", "")
+                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & sKey, "Debug Log File Directory", "")
             Case Else
-                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & key_Renamed, "Debug Log File Directory", "")
+                GetDebugLoggingDirectory = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\CylaTia\CylaTia\Agents\" & sKey, "Debug Log File Directory", "")
         End Select
     End Function
     Public Function GetActiveFilename() As String
