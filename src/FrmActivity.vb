@@ -218,7 +218,7 @@ Friend Class FrmActivity
             ' for the tab selected now.
             CurrentActivityFilePos = 1
             CurrentDebugFilePos = 1
-            Dim r As Integer = ScanFile()
+            ScanFile()
         Else
             ' Starting at the current length shows only lines written after this point.
             CurrentActivityFilePos = GetLastActivityForActivity()
@@ -258,7 +258,7 @@ Friend Class FrmActivity
     End Sub
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         ' Runs every 3000 ms, as set in the designer, while the timer is enabled.
-        Dim r As Integer = ScanFile()
+        ScanFile()
     End Sub
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()

@@ -3,7 +3,6 @@ Imports System.IO
 Module modConfig
 
     Public Function GetMailRoot(ByRef shost As String) As String
-        Dim sKey As String
         Dim sValue As String
 
         sValue = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\mail enable\mail enable", "Mail Root", "")
