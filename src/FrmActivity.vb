@@ -118,21 +118,21 @@ Friend Class FrmActivity
     Function ScanFile() As Integer
         Dim sLine As String
         Dim nFileNo As Integer
-        Dim fLog As Boolean
+        Dim fActivity As Boolean
         Dim sFileName As String
         ' Only the visible tab is scanned, so the hidden tab's position stays put until that tab
         ' is shown again.
         If Me.tabLog.SelectedIndex = 0 Then
-            fLog = True
+            fActivity = True
         Else
-            fLog = False
+            fActivity = False
         End If
         ' A new day's file is read from its start, not from the position saved in the last one.
         sFileName = GetActiveFilename
-        If fLog And sFileName <> CurrentActivityFileName Then
+        If fActivity And sFileName <> CurrentActivityFileName Then
             CurrentActivityFileName = sFileName
             CurrentActivityFilePos = 1
-        ElseIf Not fLog And sFileName <> CurrentDebugFileName Then
+        ElseIf Not fActivity And sFileName <> CurrentDebugFileName Then
             CurrentDebugFileName = sFileName
             CurrentDebugFilePos = 1
         End If
@@ -141,7 +141,7 @@ Friend Class FrmActivity
             ' Opened shared so the service can keep writing while the log is read.
             FileOpen(nFileNo, sFileName, Microsoft.VisualBasic.OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
 
-            If fLog Then
+            If fActivity Then
                 Seek(nFileNo, CurrentActivityFilePos)
             Else
                 Seek(nFileNo, CurrentDebugFilePos)
@@ -151,7 +151,7 @@ Friend Class FrmActivity
                 sLine = LineInput(nFileNo)
                 ' Lines of 10 characters or fewer are never listed.
                 If Len(sLine) > 10 Then
-                    If fLog Then
+                    If fActivity Then
                         lstActivity.Items.Add(sLine)
                     Else
                         lstDebug.Items.Add(sLine)
@@ -162,14 +162,14 @@ Friend Class FrmActivity
             ' Selecting the last item scrolls it into view. On an empty list the index is -1,
             ' which clears the selection.
             If chkLastRow.CheckState = System.Windows.Forms.CheckState.Checked Then
-                If fLog Then
+                If fActivity Then
                     lstActivity.SelectedIndex = lstActivity.Items.Count - 1
                 Else
                     lstDebug.SelectedIndex = lstDebug.Items.Count - 1
                 End If
             End If
 
-            If fLog Then
+            If fActivity Then
                 ' Saves the file length so the next scan starts after what was read now.
                 CurrentActivityFilePos = LOF(nFileNo)
             Else
